@@ -58,6 +58,33 @@ Public Class Form3
             Me.TimerO.Enabled = False
         End If
     End Sub
+    '放大显示鼠标周围的屏幕
+    Private Sub Timer0_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer0.Tick
+        ' While the cursor is inside, the picture stays, so that a click picks the colour shown.
+        If Me.Bounds.Contains(MousePosition) Then
+            Exit Sub
+        End If
+        ' A 15 x 15 square around the cursor, kept on the screen, each screen pixel drawn as a sharp block.
+        Dim vs As Rectangle = SystemInformation.VirtualScreen
+        Dim x As Integer = Min(Max(MousePosition.X - 7, vs.Left), vs.Right - 15)
+        Dim y As Integer = Min(Max(MousePosition.Y - 7, vs.Top), vs.Bottom - 15)
+        Dim src As New Bitmap(15, 15)
+        Dim g As Graphics = Graphics.FromImage(src)
+        g.CopyFromScreen(New Point(x, y), New Point(0, 0), src.Size)
+        g.Dispose()
+        Dim bmp As New Bitmap(PictureBoxX.Width, PictureBoxX.Height)
+        g = Graphics.FromImage(bmp)
+        g.InterpolationMode = InterpolationMode.NearestNeighbor
+        g.PixelOffsetMode = PixelOffsetMode.Half
+        g.DrawImage(src, New Rectangle(0, 0, bmp.Width, bmp.Height))
+        g.Dispose()
+        src.Dispose()
+        Dim old As Image = PictureBoxX.Image
+        PictureBoxX.Image = bmp
+        If old IsNot Nothing Then
+            old.Dispose()
+        End If
+    End Sub
     Private Sub MenuItems1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItems1.Tick
 
     End Sub
