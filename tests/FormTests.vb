@@ -43,6 +43,13 @@ Friend Module UI
         Return f
     End Function
 
+    ' A click in the Magnifier with the cursor on a window of colour c, which then closes.
+    Sub PickFromSwatch(ByVal c As Color)
+        Dim sw As Form = Swatch(c)
+        ClickMagnifier()
+        sw.Close()
+    End Sub
+
     ' A click on the Magnifier's picture, through the control's own MouseClick event.
     Sub ClickMagnifier()
         GetType(Control).GetMethod("OnMouseClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(
@@ -99,9 +106,7 @@ Public Class JobTests
         UI.Run(Sub(f1)
                    f1.Button1.PerformClick()
                    f1.ColorBox1.BackColor = Color.Blue
-                   Dim sw As Form = UI.Swatch(Color.FromArgb(255, 128, 0))
-                   UI.ClickMagnifier()
-                   sw.Close()
+                   UI.PickFromSwatch(Color.FromArgb(255, 128, 0))
                    Assert.Equal(Color.FromArgb(255, 128, 0).ToArgb, f1.ColorBox1.BackColor.ToArgb)
                    Assert.Equal(Color.Blue, f1.ColorBox2.BackColor)
                    Assert.Equal("#FF8000", f1.HexBox1.Text)
@@ -176,9 +181,7 @@ Public Class RuleTests
                    MyApp1.B02_Read.set011 = set011
                    MyApp1.B02_Read.set012 = set012
                    f1.Button1.PerformClick()
-                   Dim sw As Form = UI.Swatch(Color.FromArgb(r, g, b))
-                   UI.ClickMagnifier()
-                   sw.Close()
+                   UI.PickFromSwatch(Color.FromArgb(r, g, b))
                    Assert.Equal({hex, rgb, hsv}, {f1.HexBox1.Text, f1.RGBBox1.Text, f1.HSVBox1.Text})
                End Sub)
     End Sub
@@ -188,9 +191,7 @@ Public Class RuleTests
         UI.Run(Sub(f1)
                    f1.Button1.PerformClick()
                    f1.pReady = False
-                   Dim sw As Form = UI.Swatch(Color.Red)
-                   UI.ClickMagnifier()
-                   sw.Close()
+                   UI.PickFromSwatch(Color.Red)
                    Assert.Equal("", f1.HexBox1.Text)
                End Sub)
     End Sub
