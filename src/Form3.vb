@@ -184,6 +184,8 @@ Public Class Form3
         ' relative to the control.
         g.CopyFromScreen(New Point(MousePosition.X, MousePosition.Y), New Point(0, 0), bmp.Size)
         Dim myC = bmp.GetPixel(0, 0)
+        g.Dispose()
+        bmp.Dispose()
         '移动色块
         Form1.ColorBox2.BackColor = Form1.ColorBox1.BackColor
         Form1.ColorBox1.BackColor = myC
