@@ -25,7 +25,7 @@ Partial Class Form3
         Me.components = New System.ComponentModel.Container()
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(Form3))
         Me.ToolTip1 = New System.Windows.Forms.ToolTip(Me.components)
-        Me.Timer0 = New System.Windows.Forms.Timer(Me.components)
+        Me.MagnifierTimer = New System.Windows.Forms.Timer(Me.components)
         Me.ContextMenuStrip1 = New System.Windows.Forms.ContextMenuStrip(Me.components)
         Me.UndoToolStripMenuItem1 = New System.Windows.Forms.ToolStripMenuItem()
         Me.RedoToolStripMenuItem1 = New System.Windows.Forms.ToolStripMenuItem()
@@ -35,16 +35,16 @@ Partial Class Form3
         Me.PasteToolStripMenuItem1 = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripSeparator5 = New System.Windows.Forms.ToolStripSeparator()
         Me.SelectAllToolStripMenuItem1 = New System.Windows.Forms.ToolStripMenuItem()
-        Me.TimerO = New System.Windows.Forms.Timer(Me.components)
+        Me.FadeInTimer = New System.Windows.Forms.Timer(Me.components)
         Me.MenuItems1 = New System.Windows.Forms.Timer(Me.components)
         Me.PictureBoxX = New System.Windows.Forms.PictureBox()
         Me.ContextMenuStrip1.SuspendLayout()
         CType(Me.PictureBoxX, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.SuspendLayout()
         '
-        'Timer0
+        'MagnifierTimer
         '
-        Me.Timer0.Enabled = True
+        Me.MagnifierTimer.Enabled = True
         '
         'ContextMenuStrip1
         '
@@ -98,10 +98,10 @@ Partial Class Form3
         Me.SelectAllToolStripMenuItem1.Size = New System.Drawing.Size(124, 22)
         Me.SelectAllToolStripMenuItem1.Text = "Select All"
         '
-        'TimerO
+        'FadeInTimer
         '
-        Me.TimerO.Enabled = True
-        Me.TimerO.Interval = 50
+        Me.FadeInTimer.Enabled = True
+        Me.FadeInTimer.Interval = 50
         '
         'MenuItems1
         '
@@ -133,7 +133,7 @@ Partial Class Form3
     End Sub
 
     Friend WithEvents ToolTip1 As System.Windows.Forms.ToolTip
-    Friend WithEvents Timer0 As System.Windows.Forms.Timer
+    Friend WithEvents MagnifierTimer As System.Windows.Forms.Timer
     Friend WithEvents ContextMenuStrip1 As System.Windows.Forms.ContextMenuStrip
     Friend WithEvents UndoToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents RedoToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
@@ -143,7 +143,7 @@ Partial Class Form3
     Friend WithEvents PasteToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ToolStripSeparator5 As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents SelectAllToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents TimerO As System.Windows.Forms.Timer
+    Friend WithEvents FadeInTimer As System.Windows.Forms.Timer
     Friend WithEvents MenuItems1 As System.Windows.Forms.Timer
     Friend WithEvents PictureBoxX As System.Windows.Forms.PictureBox
 End Class

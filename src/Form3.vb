@@ -33,8 +33,8 @@ Public Class Form3
         Form1.Form3HBox1.Text = Me.Height
 
         '透明渐变关闭窗口
-        Me.TimerO.Enabled = False
-        ' Fades out from 1.0 to 0.1 in 10 steps, 5 ms each. TimerO is stopped first so the fade-in
+        Me.FadeInTimer.Enabled = False
+        ' Fades out from 1.0 to 0.1 in 10 steps, 5 ms each. FadeInTimer is stopped first so the fade-in
         ' cannot raise Opacity again.
         For op As Integer = 100 To 10 Step -10
             Me.Opacity = CType(op / 100, Double)
@@ -50,16 +50,16 @@ Public Class Form3
             End If
         End If
     End Sub
-    Private Sub TimerO_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TimerO.Tick
+    Private Sub FadeInTimer_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FadeInTimer.Tick
         ' Starting from Opacity 0 with a 50 ms interval, full opacity is reached after 4 ticks,
         ' about 200 ms.
         Me.Opacity += 0.25   '透明度渐变25%
         If Me.Opacity >= 1 Then
-            Me.TimerO.Enabled = False
+            Me.FadeInTimer.Enabled = False
         End If
     End Sub
     '放大显示鼠标周围的屏幕
-    Private Sub Timer0_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer0.Tick
+    Private Sub MagnifierTimer_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MagnifierTimer.Tick
         ' While the cursor is inside, the picture stays, so that a click picks the colour shown.
         If Me.Bounds.Contains(MousePosition) Then
             Exit Sub
