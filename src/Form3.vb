@@ -37,7 +37,7 @@ Public Class Form3
         ' Fades out from 1.0 to 0.1 in 10 steps, 5 ms each. FadeInTimer is stopped first so the fade-in
         ' cannot raise Opacity again.
         For op As Integer = 100 To 10 Step -10
-            Me.Opacity = CType(op / 100, Double)
+            Me.Opacity = op / 100
             Me.Refresh()
             Thread.Sleep(5)
         Next
@@ -121,10 +121,9 @@ Public Class Form3
     ''' gives 30.12, 100, 100.
     ''' </summary>
     Private Function xGetHSV(ByVal myColor As Color) As Double()
-        Dim r As Double()
-        Dim Cr As Integer = myColor.R.ToString
-        Dim Cg As Integer = myColor.G.ToString
-        Dim Cb As Integer = myColor.B.ToString
+        Dim Cr As Integer = myColor.R
+        Dim Cg As Integer = myColor.G
+        Dim Cb As Integer = myColor.B
 
         Dim List As New List(Of Integer)
         List.Add(Cr)
@@ -166,8 +165,7 @@ Public Class Form3
         Else
             Cv = 0
         End If
-        r = {Ch, Cs, Cv}
-        Return r
+        Return {Ch, Cs, Cv}
     End Function
 
 
@@ -182,14 +180,13 @@ Public Class Form3
         Dim g As Graphics = Graphics.FromImage(bmp)
         ' MousePosition is in screen coordinates, which CopyFromScreen needs. e.Location is
         ' relative to the control.
-        g.CopyFromScreen(New Point(MousePosition.X, MousePosition.Y), New Point(0, 0), bmp.Size)
+        g.CopyFromScreen(MousePosition, New Point(0, 0), bmp.Size)
         Dim myC = bmp.GetPixel(0, 0)
         g.Dispose()
         bmp.Dispose()
         '移动色块
         Form1.ColorBox2.BackColor = Form1.ColorBox1.BackColor
         Form1.ColorBox1.BackColor = myC
-        Dim p As PictureBox = CType(sender, PictureBox)
         Try
             '输出颜色信息
             If B02_Read.set006 = "1" Then
