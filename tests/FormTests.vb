@@ -57,7 +57,7 @@ Friend Module UI
     End Sub
 End Module
 
-Public Class JobTests
+Public Class UserFlowTests
 
     <Fact>
     Public Sub StartReadsTheSettingsBeforeReady()
